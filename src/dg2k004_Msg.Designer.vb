@@ -211,6 +211,7 @@ Partial Class dg2k004_Msg
         Me.Controls.Add(Me.PN_Details)
         Me.Controls.Add(Me.PN_Msg)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
         Me.Name = "dg2k004_Msg"
         Me.Padding = New System.Windows.Forms.Padding(5)
         Me.ShowIcon = False

@@ -47,7 +47,7 @@ Public Class dg2k004_Msg
             If MsgLocation.Length > 0 Then
                 ' The details read as ">location<", a blank line, the details, then a blank line
                 ' and the SQL when MsgSql is given.
-                RB_Details.Text = "In Routine >" & MsgLocation & "<" & vbCr & vbCr
+                RB_Details.Text = "In Routine >" & MsgLocation & "<" & vbLf & vbLf
             End If
         End If
 
@@ -55,7 +55,7 @@ Public Class dg2k004_Msg
 
         If MsgSql Is Nothing = False Then
             If MsgSql.Length > 0 Then
-                RB_Details.Text = RB_Details.Text & vbCr & vbCr & MsgSql
+                RB_Details.Text = RB_Details.Text & vbLf & vbLf & MsgSql
             End If
         End If
 
