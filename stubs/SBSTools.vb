@@ -1,6 +1,5 @@
 ' Stand-in for the maker's shared library SBSTools, which no registry serves: only the members
 ' that dg2k004 calls (the message types, the user's language and the text lookup).
-Imports System.Collections.Generic
 
 Namespace SBSTools
 

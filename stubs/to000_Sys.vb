@@ -1,6 +1,5 @@
 ' Stand-in for the maker's shared library to000_Sys, which no registry serves: only the key
 ' number that dg2k004 reads in its KeyDown handler.
-Imports System.Windows.Forms
 
 Namespace to000_Sys
 

@@ -24,6 +24,10 @@ Public Class MsgTests
         Return Dlg.Controls.Find(Name, True)(0)
     End Function
 
+    Private Sub Click(Dlg As dg2k004_Msg, Name As String)
+        CType(Find(Dlg, Name), Button).PerformClick()
+    End Sub
+
     <Fact>
     Public Sub Buttons_ShowTheModeInTheLanguage_AndAnswerTheClick()
         SBSTools.SysVar.Gs_LANG = "EN"
@@ -33,13 +37,9 @@ Public Class MsgTests
                                    Assert.Equal("OK", Find(Dlg, "Btn_Ok").Text)
                                    Assert.Equal("Cancel", Find(Dlg, "Btn_Cancel").Text)
                                    Assert.False(Find(Dlg, "Btn_Retry").Visible Or Find(Dlg, "Btn_Ignore").Visible)
-                                   CType(Find(Dlg, "Btn_Cancel"), Button).PerformClick()
+                                   Click(Dlg, "Btn_Cancel")
                                End Sub)
         Assert.Equal(DialogResult.Cancel, Result)
-    End Sub
-
-    Private Sub Click(Dlg As dg2k004_Msg, Name As String)
-        CType(Find(Dlg, Name), Button).PerformClick()
     End Sub
 
     <Fact>
@@ -100,32 +100,35 @@ Public Class MsgTests
     Public Sub YesNoModes_AnswerYesAndNo_WithTheirCaptions()
         SBSTools.SysVar.Gs_LANG = "DE"
         Dim Dlg As New dg2k004_Msg With {.Msg = "x", .MsgBtn = MessageBoxButtons.YesNo}
-        Assert.Equal(DialogResult.Yes, Show(Dlg, Sub()
-                                                     Assert.Equal("Ja", Find(Dlg, "Btn_Ok").Text)
-                                                     Assert.Equal("Nein", Find(Dlg, "Btn_Ignore").Text)
-                                                     Assert.False(Find(Dlg, "Btn_Cancel").Visible)
-                                                     Click(Dlg, "Btn_Ok")
-                                                 End Sub))
-        Dim Dlg2 As New dg2k004_Msg With {.Msg = "x", .MsgBtn = MessageBoxButtons.YesNoCancel}
-        Assert.Equal(DialogResult.No, Show(Dlg2, Sub()
-                                                     Assert.True(Find(Dlg2, "Btn_Cancel").Visible)
-                                                     Click(Dlg2, "Btn_Ignore")
-                                                 End Sub))
+        Dim Result = Show(Dlg, Sub()
+                                   Assert.Equal("Ja", Find(Dlg, "Btn_Ok").Text)
+                                   Assert.Equal("Nein", Find(Dlg, "Btn_Ignore").Text)
+                                   Assert.False(Find(Dlg, "Btn_Cancel").Visible)
+                                   Click(Dlg, "Btn_Ok")
+                               End Sub)
+        Assert.Equal(DialogResult.Yes, Result)
+        Dlg = New dg2k004_Msg With {.Msg = "x", .MsgBtn = MessageBoxButtons.YesNoCancel}
+        Result = Show(Dlg, Sub()
+                               Assert.True(Find(Dlg, "Btn_Cancel").Visible)
+                               Click(Dlg, "Btn_Ignore")
+                           End Sub)
+        Assert.Equal(DialogResult.No, Result)
     End Sub
 
     <Fact>
     Public Sub AbortRetryIgnore_ShowsRetryCancelAndIgnore()
         SBSTools.SysVar.Gs_LANG = "EN"
         Dim Dlg As New dg2k004_Msg With {.Msg = "x", .MsgBtn = MessageBoxButtons.AbortRetryIgnore}
-        Assert.Equal(DialogResult.Ignore, Show(Dlg, Sub()
-                                                        Assert.False(Find(Dlg, "Btn_Ok").Visible)
-                                                        Assert.Equal("Retry", Find(Dlg, "Btn_Retry").Text)
-                                                        Assert.True(Find(Dlg, "Btn_Cancel").Visible)
-                                                        Assert.Equal("Ignore", Find(Dlg, "Btn_Ignore").Text)
-                                                        Click(Dlg, "Btn_Ignore")
-                                                    End Sub))
-        Dim Dlg2 As New dg2k004_Msg With {.Msg = "x", .MsgBtn = MessageBoxButtons.AbortRetryIgnore}
-        Assert.Equal(DialogResult.Retry, Show(Dlg2, Sub() Click(Dlg2, "Btn_Retry")))
+        Dim Result = Show(Dlg, Sub()
+                                   Assert.False(Find(Dlg, "Btn_Ok").Visible)
+                                   Assert.Equal("Retry", Find(Dlg, "Btn_Retry").Text)
+                                   Assert.True(Find(Dlg, "Btn_Cancel").Visible)
+                                   Assert.Equal("Ignore", Find(Dlg, "Btn_Ignore").Text)
+                                   Click(Dlg, "Btn_Ignore")
+                               End Sub)
+        Assert.Equal(DialogResult.Ignore, Result)
+        Dlg = New dg2k004_Msg With {.Msg = "x", .MsgBtn = MessageBoxButtons.AbortRetryIgnore}
+        Assert.Equal(DialogResult.Retry, Show(Dlg, Sub() Click(Dlg, "Btn_Retry")))
     End Sub
 
     <Fact>
