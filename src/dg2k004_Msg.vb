@@ -39,8 +39,14 @@ Public Class dg2k004_Msg
         SetMsgTyp()
         SetMsgView()
 
-        ' Carriage returns are removed, so "A" & vbCrLf & "B" becomes "A" & vbLf & "B".
-        TB_Msg.Text = Replace(Msg, vbCr, "")
+        ' The form is already placed when Shown fires, so it is centered again at its new size: on
+        ' the screen, then on its owner where it has one.
+        CenterToScreen()
+        CenterToParent()
+
+        ' Carriage returns are removed and each line feed becomes vbCrLf, the only line break a
+        ' multiline TextBox shows, so "A" & vbLf & "B" and "A" & vbCrLf & "B" both show two lines.
+        TB_Msg.Text = Replace(Replace(Msg, vbCr, ""), vbLf, vbCrLf)
 
 
         If MsgLocation Is Nothing = False Then
