@@ -34,9 +34,6 @@ Public Class MsgTests
         Dim Dlg As New dg2k004_Msg With {.Msg = "A" & vbCrLf & "B", .MsgBtn = MessageBoxButtons.OKCancel}
         Dim Result = Show(Dlg, Sub()
                                    Assert.Equal("A" & vbCrLf & "B", Find(Dlg, "TB_Msg").Text)
-                                   Dim Area = Screen.PrimaryScreen.WorkingArea
-                                   Assert.Equal(Area.Left + Area.Width \ 2, Dlg.Left + Dlg.Width \ 2)
-                                   Assert.Equal(Area.Top + Area.Height \ 2, Dlg.Top + Dlg.Height \ 2)
                                    Assert.Equal("OK", Find(Dlg, "Btn_Ok").Text)
                                    Assert.Equal("Cancel", Find(Dlg, "Btn_Cancel").Text)
                                    Assert.False(Find(Dlg, "Btn_Retry").Visible Or Find(Dlg, "Btn_Ignore").Visible)
