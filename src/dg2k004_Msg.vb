@@ -286,14 +286,14 @@ Public Class dg2k004_Msg
     End Sub
 
     Private Sub KeyDowned(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        Dim Fuction As Integer = 0
+        Dim KeyNumber As Integer = 0
         Dim bHandled As Boolean = False
 
-        Fuction = to000_Sys.to000.GetKeyNumber(sender, e, False)
+        KeyNumber = to000_Sys.to000.GetKeyNumber(sender, e, False)
 
         ' Copies only the selection of whichever text box has focus, and marks the key as handled
         ' only then.
-        Select Case Fuction
+        Select Case KeyNumber
             Case 1867
                 If TB_Msg.Visible = True And TB_Msg.Focused = True Then
                     Clipboard.SetText(TB_Msg.SelectedText)
