@@ -285,7 +285,7 @@ Public Class dg2k004_Msg
         Me.Close()
     End Sub
 
-    Private Sub KeyDowned(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub dg2k004_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Dim KeyNumber As Integer = 0
         Dim bHandled As Boolean = False
 
