@@ -306,11 +306,6 @@ Public Class dg2k004_Msg
             Case Else
         End Select
 
-
-        Dim Preview As Object = Nothing
-
-        If Preview Is Nothing = False Then Preview.focus()
-
         e.Handled = bHandled
 
     End Sub
